@@ -32,6 +32,8 @@ Public Class AlbumArtForm
 
     Private Sub AlbumArtForm_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ' Load UrlToCoverArt.dat file at startup
+        ' Load has closed the form when the file is missing, but Mono still raises Shown then.
+        If FileSystem.FileExists(UrlToCoverArt) = False Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         AADataGridView.Rows.Clear()
         StatusHeaderLabel.Text = "Working..." 'Indicate to the user what state the program is in
@@ -318,6 +320,34 @@ Public Class AlbumArtForm
         If clickedCell IsNot Nothing Then
             AADataGridView.Rows.RemoveAt(clickedCell.RowIndex)
         End If
+    End Sub
+
+    Private Sub Deserialize(ByVal FileName As String)
+        ' The DAT file is a binary-serialized Hashtable: music file path -> AlbumArt file path
+        Dim CoverArt As Hashtable
+        Using DatStream As New IO.FileStream(FileName, IO.FileMode.Open, IO.FileAccess.Read)
+            Dim Formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            CoverArt = Formatter.Deserialize(DatStream)
+        End Using
+        ' Sorted by music path, so the tracks of a folder sit together as a scan adds them
+        Dim MusicFiles(CoverArt.Count - 1) As String
+        CoverArt.Keys.CopyTo(MusicFiles, 0)
+        Array.Sort(MusicFiles, StringComparer.OrdinalIgnoreCase)
+        For Each MusicFile In MusicFiles
+            AddToDataGridView(MusicFile, CoverArt(MusicFile))
+        Next
+    End Sub
+
+    Private Sub Serialize(ByVal FileName As String)
+        ' Every row of the DataGridView becomes one entry of the Hashtable
+        Dim CoverArt As New Hashtable
+        For Each AARow As DataGridViewRow In AADataGridView.Rows
+            CoverArt(AARow.Cells(0).Value) = AARow.Cells(1).Value
+        Next
+        Using DatStream As New IO.FileStream(FileName, IO.FileMode.Create)
+            Dim Formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            Formatter.Serialize(DatStream, CoverArt)
+        End Using
     End Sub
 
     Private Sub AddToDataGridView(ByVal MusicFile As String, ByVal AlbumArtFile As String)

@@ -214,15 +214,15 @@ Public Class DownloadForm
         If AABox1.BorderStyle = BorderStyle.Fixed3D Then
             ' Save without a format keeps the downloaded image's own encoding, whatever the .jpg
             ' name says.
-            AABox1.Image.Save(DestFolder & "\Folder.jpg")
+            AABox1.Image.Save(FileIO.FileSystem.CombinePath(DestFolder, "Folder.jpg"))
         ElseIf AABox2.BorderStyle = BorderStyle.Fixed3D Then
-            AABox2.Image.Save(DestFolder & "\Folder.jpg")
+            AABox2.Image.Save(FileIO.FileSystem.CombinePath(DestFolder, "Folder.jpg"))
         ElseIf AABox3.BorderStyle = BorderStyle.Fixed3D Then
-            AABox3.Image.Save(DestFolder & "\Folder.jpg")
+            AABox3.Image.Save(FileIO.FileSystem.CombinePath(DestFolder, "Folder.jpg"))
         ElseIf AABox4.BorderStyle = BorderStyle.Fixed3D Then
-            AABox4.Image.Save(DestFolder & "\Folder.jpg")
+            AABox4.Image.Save(FileIO.FileSystem.CombinePath(DestFolder, "Folder.jpg"))
         ElseIf AABox5.BorderStyle = BorderStyle.Fixed3D Then
-            AABox5.Image.Save(DestFolder & "\Folder.jpg")
+            AABox5.Image.Save(FileIO.FileSystem.CombinePath(DestFolder, "Folder.jpg"))
         End If
         'check if hide is enabled
         If My.Settings.HideDownload Then
