@@ -24,6 +24,21 @@ Public Class SettingsHelpAboutTests
     End Sub
 
     <Fact>
+    Public Sub SavedSettingsReadBackAsChosenAndTheOthersKeepTheirDefaults()
+        ' A user who has saved no settings yet
+        For Each UserConfig As String In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
+            IO.File.Delete(UserConfig)
+        Next
+        Settings.Reload()
+        Settings.FileType = "flac"
+        Settings.Save()
+        Settings.Reload()
+        Assert.Equal("flac", Settings.FileType)
+        Assert.Equal("Folder.jpg", Settings.AlbumArtName)
+        Assert.True(Settings.Backup)
+    End Sub
+
+    <Fact>
     Public Sub SettingsRefuseForbiddenCharactersWithAHintAndRefillAnEmptyBox()
         Dim Form = StartMainWindow(New Hashtable)
         Dim Forbidden As New KeyPressEventArgs("*"c)
