@@ -269,7 +269,13 @@ Public Class AlbumArtForm
     End Sub
 
     Private Sub DonateButton_Click(sender As Object, e As EventArgs) Handles DonateButton.Click
-        Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=YOUR_PAYPAL_BUSINESS_ID&lc=DK&item_name=WMC%20%2d%20AlbumArt%20Utility&currency_code=EUR&bn=PP%2dDonationsBF%3abtn_donate_SM%2egif%3aNonHosted")
+        Dim DonatePage As String = "https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=YOUR_PAYPAL_BUSINESS_ID&lc=DK&item_name=WMC%20%2d%20AlbumArt%20Utility&currency_code=EUR&bn=PP%2dDonationsBF%3abtn_donate_SM%2egif%3aNonHosted"
+        ' Mono hands no web address to the browser itself, so it goes to xdg-open there.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Process.Start("xdg-open", DonatePage)
+        Else
+            Process.Start(DonatePage)
+        End If
     End Sub
 
     Private Sub DataGridView_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles AADataGridView.CellBeginEdit
@@ -311,6 +317,8 @@ Public Class AlbumArtForm
                 ' Determine the cell that was clicked
                 clickedCell = AADataGridView.Rows(hti.RowIndex).Cells(hti.ColumnIndex)
                 AADataGridView.CurrentCell = clickedCell
+                ' Mono's DataGridView shows no column ContextMenuStrip, so it is opened here.
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then RowContextMenuStrip.Show(AADataGridView, e.Location)
             End If
         End If
     End Sub

@@ -136,11 +136,32 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub DeleteRowRemovesTheRightClickedRow()
-        Dim Form = StartMainWindow(New Hashtable From {{"/m/A/1.mp3", "NoAlbumArtFound!"}, {"/m/B/1.mp3", "NoAlbumArtFound!"}})
+    Public Sub RightClickOpensTheRowMenuWhoseDeleteRowRemovesThatRow()
+        Dim Form = StartMainWindow(New Hashtable From {{"/m/A/1.mp3", "NoAlbumArtFound!"}, {"/m/B/1.mp3", "NoAlbumArtFound!"}, {"/m/C/1.mp3", "NoAlbumArtFound!"}})
         Dim Cell As Drawing.Rectangle = Form.AADataGridView.GetCellDisplayRectangle(0, 1, False)
         Raise(Form.AADataGridView, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, Cell.X + 5, Cell.Y + 5, 0))
+        Assert.True(Form.RowContextMenuStrip.Visible)
         Form.DeleteRow.PerformClick()
-        Assert.Equal({"/m/A/1.mp3 > NoAlbumArtFound!"}, Rows(Form))
+        Assert.Equal({"/m/A/1.mp3 > NoAlbumArtFound!", "/m/C/1.mp3 > NoAlbumArtFound!"}, Rows(Form))
+    End Sub
+
+    <Fact>
+    Public Sub DonateHandsTheDonationPageToXdgOpenAndKeepsRunning()
+        Dim Bin As String = IO.Path.Combine(Music, "bin")
+        Dim Handed As String = IO.Path.Combine(Bin, "handed.txt")
+        IO.Directory.CreateDirectory(Bin)
+        IO.File.WriteAllText(IO.Path.Combine(Bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & Handed & "'" & vbLf)
+        Process.Start("chmod", "+x """ & IO.Path.Combine(Bin, "xdg-open") & """").WaitForExit()
+        Dim OldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Bin & ":" & OldPath)
+        Try
+            Dim Form = StartMainWindow(New Hashtable)
+            Form.DonateButton.PerformClick()
+            WaitFor(Function() IO.File.Exists(Handed) AndAlso IO.File.ReadAllText(Handed) <> "")
+            Assert.StartsWith("https://www.paypal.com/cgi-bin/webscr?cmd=_donations", IO.File.ReadAllText(Handed))
+            Assert.True(Form.Visible)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", OldPath)
+        End Try
     End Sub
 End Class
