@@ -324,8 +324,8 @@ Public Class AlbumArtForm
     End Sub
 
     Private Sub DeleteRow_Click(sender As Object, e As EventArgs) Handles DeleteRow.Click
-        ' Delete row from DataGridView
-        If clickedCell IsNot Nothing Then
+        ' Delete row from DataGridView. A cell whose row is already gone belongs to no grid.
+        If clickedCell IsNot Nothing AndAlso clickedCell.DataGridView IsNot Nothing Then
             AADataGridView.Rows.RemoveAt(clickedCell.RowIndex)
         End If
     End Sub

@@ -42,6 +42,8 @@ Public Class DownloadForm
             SearchTextBox.Enabled = True
             SearchButton.Enabled = True
             SearchTextBox.Text = GetSearchParameters(AlbumArtListBox.SelectedItem)
+            ' A cover chosen for the folder selected before must be chosen again for this one.
+            DownloadButton.Enabled = False
         End If
     End Sub
 
@@ -94,7 +96,7 @@ Public Class DownloadForm
             Catch ex As System.Web.Services.Protocols.SoapException
                 ' The specific exceptions must be caught before the general Exception, or they
                 ' would never be reached.
-                MsgBox(ex.Detail, MsgBoxStyle.Information)
+                MsgBox(ex.Message, MsgBoxStyle.Information)
             Catch ex As System.Net.WebException
                 MsgBox("No internet connection!", MsgBoxStyle.Information)
             Catch ex As Exception
@@ -182,6 +184,14 @@ Public Class DownloadForm
     End Sub
 
     Private Sub AABox_LoadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs) Handles AABox1.LoadCompleted, AABox2.LoadCompleted, AABox3.LoadCompleted, AABox4.LoadCompleted, AABox5.LoadCompleted
+        ' A link that failed to load leaves the error image, which is no cover: it gets no size and,
+        ' with its location cleared, can't be chosen.
+        If e.Error IsNot Nothing Then
+            Dim Box As PictureBox = sender
+            Box.ImageLocation = Nothing
+            Box.Image = Box.ErrorImage
+            Exit Sub
+        End If
         Select Case CType(sender, PictureBox).Name
             Case "AABox1"
                 ' This is the downloaded image's own size, not the stretched 100 x 100 preview,

@@ -63,6 +63,13 @@ Public Class DownloadTests
                                         WaitFor(Function() .AALabel3.Text.EndsWith("pixel"))
                                         Size = .AALabel1.Text
                                         Raise(.AABox1, "OnClick", EventArgs.Empty)
+                                        ' Another folder selected: the cover chosen for Album isn't saved there
+                                        .AlbumArtListBox.SelectedItem = Other
+                                        Raise(.AlbumArtListBox, "OnClick", EventArgs.Empty)
+                                        .DownloadButton.PerformClick()
+                                        .AlbumArtListBox.SelectedItem = Album
+                                        Raise(.AlbumArtListBox, "OnClick", EventArgs.Empty)
+                                        Raise(.AABox1, "OnClick", EventArgs.Empty)
                                         .DownloadButton.PerformClick()
                                         Left = .AlbumArtListBox.Items.Cast(Of String)().ToArray()
                                         .CloseButton.PerformClick()
@@ -72,6 +79,7 @@ Public Class DownloadTests
         Assert.Equal({Album, Other}.OrderBy(Function(Folder) Folder), Listed.OrderBy(Function(Folder) Folder))
         Assert.Equal("300 x 300 pixel", Size)
         Assert.Equal({Other}, Left)
+        Assert.False(IO.File.Exists(IO.Path.Combine(Other, "Folder.jpg")))
         Dim Cover As String = IO.Path.Combine(Album, "Folder.jpg")
         Assert.Equal(300, Drawing.Image.FromFile(Cover).Width)
         Assert.True(IO.File.GetAttributes(Cover).HasFlag(IO.FileAttributes.ReadOnly))
@@ -102,6 +110,25 @@ Public Class DownloadTests
     Public Sub ASearchWithTheServiceDownSaysNoInternetConnection()
         Settings("WMCAAU_net_bing_api") = "http://127.0.0.1:" & SearchServiceFixture.FreePort() & "/soap.asmx"
         Assert.Equal("No internet connection!", SearchMessage("Northern Lights"))
+    End Sub
+
+    <Fact>
+    Public Sub ASearchThatTheServiceFaultsShowsTheFaultsMessage()
+        Dim Port As Integer = SearchServiceFixture.FreePort()
+        Dim Listener As New Net.HttpListener
+        Listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+        Listener.Start()
+        Listener.BeginGetContext(Sub(Result)
+                                     Dim Context = Listener.EndGetContext(Result)
+                                     Dim Fault = Text.Encoding.UTF8.GetBytes("<soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body><soap:Fault><faultcode>soap:Client</faultcode><faultstring>Invalid AppId</faultstring><detail><Error>AppId</Error></detail></soap:Fault></soap:Body></soap:Envelope>")
+                                     Context.Response.StatusCode = 500
+                                     Context.Response.ContentType = "text/xml; charset=utf-8"
+                                     Context.Response.OutputStream.Write(Fault, 0, Fault.Length)
+                                     Context.Response.Close()
+                                 End Sub, Nothing)
+        Settings("WMCAAU_net_bing_api") = "http://127.0.0.1:" & Port & "/soap.asmx"
+        Assert.Equal("Invalid AppId", SearchMessage("Northern Lights"))
+        Listener.Close()
     End Sub
 
     ''' <summary>Searches for Text in the download window, as a user would, and returns the message that it shows.</summary>

@@ -143,6 +143,9 @@ Public Class MainWindowTests
         Assert.True(Form.RowContextMenuStrip.Visible)
         Form.DeleteRow.PerformClick()
         Assert.Equal({"/m/A/1.mp3 > NoAlbumArtFound!", "/m/C/1.mp3 > NoAlbumArtFound!"}, Rows(Form))
+        ' The menu opened again with no cell right-clicked, as over the column header, has no row to delete
+        Form.DeleteRow.PerformClick()
+        Assert.Equal({"/m/A/1.mp3 > NoAlbumArtFound!", "/m/C/1.mp3 > NoAlbumArtFound!"}, Rows(Form))
     End Sub
 
     <Fact>
